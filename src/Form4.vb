@@ -340,6 +340,46 @@ Public Class Form4
     Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs)
     End Sub
 
+    Private folderBrowserDialog1 As FolderBrowserDialog
+
+    Private Sub VientiMuisttikulleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VientiMuisttikulleToolStripMenuItem.Click
+        Dim kohde As String
+        Dim lkm As Integer = 0
+
+        folderBrowserDialog1 = New FolderBrowserDialog()
+        ' Peruutus ei muuta mitään
+        If folderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        kohde = folderBrowserDialog1.SelectedPath
+        For Each tiedosto As String In Directory.GetFiles(hakemisto, "*." + tunnus)
+            File.Copy(tiedosto, Path.Combine(kohde, Path.GetFileName(tiedosto)), True)
+            lkm = lkm + 1
+        Next
+        MsgBox("Turnauksen " + tunnus + " tiedostoja on kopioitu " + CStr(lkm) + " kpl hakemistoon" + vbCrLf + kohde)
+    End Sub
+
+    Private Sub HakuMuistitikultaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HakuMuistitikultaToolStripMenuItem.Click
+        Dim lahde As String
+        Dim tiedostot() As String
+
+        folderBrowserDialog1 = New FolderBrowserDialog()
+        If folderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        lahde = folderBrowserDialog1.SelectedPath
+        tiedostot = Directory.GetFiles(lahde, "*." + tunnus)
+        If tiedostot.Length = 0 Then
+            MsgBox("Hakemistosta " + lahde + vbCrLf + "ei löydy turnauksen " + tunnus + " tiedostoja")
+            Exit Sub
+        End If
+        If MsgBox("Turnauksen " + tunnus + " tiedostot hakemistossa " + hakemisto + vbCrLf +
+                  "korvataan hakemiston " + lahde + " tiedostoilla." + vbCrLf + "Haluatko jatkaa?",
+                  MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2, "Varoitus") <> MsgBoxResult.Yes Then Exit Sub
+        For Each tiedosto As String In tiedostot
+            File.Copy(tiedosto, hakemisto + "" + Path.GetFileName(tiedosto), True)
+        Next
+        MsgBox("Turnauksen " + tunnus + " tiedostot on haettu hakemistosta" + vbCrLf + lahde)
+        ' Turnauksen tila luetaan uudestaan haetuista tiedostoista
+        Form4_load(sender, e)
+    End Sub
+
 
     Private Sub ViimeisenKierroksenParienMitätöintiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ViimeisenKierroksenParienMitätöintiToolStripMenuItem.Click
 
