@@ -43,7 +43,7 @@ Public Class TulostenKirjaus
         '---------------------------------------------------
         'Kopioidaan parit korpar-tauluun
         ReDim korpar(KP, 2)
-        tiedPolku = hakemisto + "\parit." + tunnus
+        tiedPolku = hakemisto + "\PARIT." + tunnus
         FileOpen(9, tiedPolku, OpenMode.Random, , , Len(pa))  'Varsinaiset parit
         For i = 1 To KP
             ' Records are keyed 1000 × round + number, so round 3 item 17 is record 3017; numbers

@@ -19,7 +19,7 @@ Public Module Apu
 
     ''' <summary>
     ''' Seuraavien modaalisten ikkunoiden vastaukset järjestyksessä: MsgBoxResult viestille,
-    ''' kansion polku (tai Nothing = peruutus) kansion valinnalle, Action(Of Form) omalle
+    ''' kansion polku (tai Nothing = peruutus) kansion valinnalle, Sub(lomake As Form) omalle
     ''' lomakkeelle. Viesti, jolle ei ole vastausta, kuitataan OK:lla.
     ''' </summary>
     Public Sub Vastaa(ParamArray v() As Object)
@@ -41,8 +41,12 @@ Public Module Apu
             ElseIf omistaja IsNot Nothing Then
                 If v IsNot Nothing Then CType(omistaja.GetValue(f), FolderBrowserDialog).SelectedPath = CStr(v)
                 f.DialogResult = If(v Is Nothing, DialogResult.Cancel, DialogResult.OK)
-            ElseIf TypeOf v Is Action(Of Form) Then
-                CType(v, Action(Of Form))(f)
+            ElseIf TypeOf v Is [Delegate] Then
+                Try
+                    CType(v, [Delegate]).DynamicInvoke(f)
+                Catch ex As Exception
+                    Viestit.Add(ex.ToString)
+                End Try
             Else
                 f.Close()
             End If
