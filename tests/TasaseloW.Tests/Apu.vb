@@ -35,18 +35,18 @@ Public Module Apu
             Dim v As Object = If(vastaukset.Count > 0, vastaukset.Dequeue(), Nothing)
             Dim teksti = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Dim omistaja = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)
-            If teksti IsNot Nothing Then
-                Viestit.Add(CStr(teksti.GetValue(f)))
-                f.DialogResult = If(v Is Nothing, DialogResult.OK, CType(CInt(v), DialogResult))
-            ElseIf omistaja IsNot Nothing Then
-                If v IsNot Nothing Then CType(omistaja.GetValue(f), FolderBrowserDialog).SelectedPath = CStr(v)
-                f.DialogResult = If(v Is Nothing, DialogResult.Cancel, DialogResult.OK)
-            ElseIf TypeOf v Is [Delegate] Then
+            If TypeOf v Is [Delegate] Then
                 Try
                     CType(v, [Delegate]).DynamicInvoke(f)
                 Catch ex As Exception
                     Viestit.Add(ex.ToString)
                 End Try
+            ElseIf teksti IsNot Nothing Then
+                Viestit.Add(CStr(teksti.GetValue(f)))
+                f.DialogResult = If(v Is Nothing, DialogResult.OK, CType(CInt(v), DialogResult))
+            ElseIf omistaja IsNot Nothing AndAlso TypeOf omistaja.GetValue(f) Is FolderBrowserDialog Then
+                If v IsNot Nothing Then CType(omistaja.GetValue(f), FolderBrowserDialog).SelectedPath = CStr(v)
+                f.DialogResult = If(v Is Nothing, DialogResult.Cancel, DialogResult.OK)
             Else
                 f.Close()
             End If
