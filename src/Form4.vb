@@ -373,7 +373,7 @@ Public Class Form4
                   "korvataan hakemiston " + lahde + " tiedostoilla." + vbCrLf + "Haluatko jatkaa?",
                   MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2, "Varoitus") <> MsgBoxResult.Yes Then Exit Sub
         For Each tiedosto As String In tiedostot
-            File.Copy(tiedosto, hakemisto + "" + Path.GetFileName(tiedosto), True)
+            File.Copy(tiedosto, Path.Combine(hakemisto, Path.GetFileName(tiedosto)), True)
         Next
         MsgBox("Turnauksen " + tunnus + " tiedostot on haettu hakemistosta" + vbCrLf + lahde)
         ' Turnauksen tila luetaan uudestaan haetuista tiedostoista
