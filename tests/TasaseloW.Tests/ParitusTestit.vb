@@ -74,4 +74,31 @@ Public Class ParitusTestit
         Assert.Equal({1, 5, 2, 3}, {KPARIT(0, 0), KPARIT(0, 1), KPARIT(1, 0), KPARIT(1, 1)})
         Assert.Equal({"1-5", "2-3"}, Parit(1))
     End Sub
+
+    <Fact>
+    Public Sub ViimeisenKierroksenMitatointiJaLisakierrosParitetaan()
+        Turnaus(3, 2000, 1900, 1800, 1700, 1600, 1500)
+        For kierros As Integer = 1 To 3
+            SeuraavaKierros()
+            Tulokset("1-0", "½-½", "0-1")
+        Next
+        F.Form4.Show()
+        Vastaa(MsgBoxResult.Yes)
+        F.Form4.ViimeisenKierroksenParienMitätöintiToolStripMenuItem.PerformClick()
+        Assert.Equal({2, 0}, {Kilpailu(20).KR, Kilpailu(3).LASKU})
+        Assert.Equal({0, -10}, {Tulos(3, 1).VASTUS, Tulos(3, 1).TULOS})
+        Assert.Contains("kierroksen 2 jälkeen", File.ReadAllLines(Path.Combine(hakemisto, "TULOKSET.TST"))(0))
+
+        F.Form3.Close()
+        SeuraavaKierros()                                ' kierros 3 uudestaan
+        Tulokset("1-0", "½-½", "0-1")
+        F.Form4.Close()
+        F.Form4.Show()
+        F.Form4.LisataanKilpailuunUusiKierrosToolStripMenuItem.PerformClick()
+        Assert.Equal(4, Kilpailu(20).KIERM)
+        F.Form3.Close()
+        SeuraavaKierros()
+        Assert.Equal({4, 3}, {Kilpailu(20).KR, Kilpailu(4).KPLKM})
+        Assert.NotEqual(0, Tulos(4, 1).VASTUS)
+    End Sub
 End Class
