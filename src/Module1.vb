@@ -333,9 +333,9 @@ Public Module Module1
         Else
             vapaat.Add(0)
         End If
-        ' Väriehto on voimassa, jos sen kanssa löytyy jokin paritus
-        For Each varEhto As Boolean In {parienVariEhto, False}
-            For Each varap In vapaat
+        ' Vapaakierros heikoimmalle, jolla paritus löytyy; väriehto on voimassa, jos sen kanssa löytyy jokin paritus
+        For Each varap In vapaat
+            For Each varEhto As Boolean In {parienVariEhto, False}
                 parit = New List(Of Integer())
                 If Parita(mukana.Where(Function(p) p <> varap).ToList(), tavanneet, tarve, varEhto, parit) Then Exit For
                 parit = Nothing
