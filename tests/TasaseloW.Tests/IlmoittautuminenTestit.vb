@@ -39,9 +39,9 @@ Public Class IlmoittautuminenTestit
     Public Sub KopioidutJaKysellenLisatytSelataanPoistetaanJaTiedostotTehdaanNiista()
         ' aiempi turnaus samassa hakemistossa
         File.WriteAllLines(Path.Combine(hakemisto, "PELAAJAT.VAN"), {
-            "Aho Pekka                HSK       1700    30       L",
-            "Virtanen Matti           TammerSK  1850   120       L",
-            "Laine Liisa              ESS       1600    12       L"})
+            "Aho Pekka                HSK      1700    30       L",
+            "Virtanen Matti           TammerSK 1850   120       L",
+            "Laine Liisa              ESS      1600    12       L"})
         LuePelaajat()
         Ilmoita("Virtanen", "Matti", "TammerSK", 1850, 120)
         F.Form2.Show()

@@ -74,4 +74,20 @@ Public Class TiedostotTestit
         Assert.Equal(1555, Perus(2).SELO)
         Assert.Equal(1555, Tulos(1, 2).SELO)
     End Sub
+
+    <Fact>
+    Public Sub UusienSelojenPaivitysPaivittaaMyosPerusJaTulos()
+        Turnaus(5, 1500, 1600)
+        Dim rivi As String = Space(64)
+        Mid(rivi, 7, 18) = "PELAAJAA"
+        Mid(rivi, 25, 12) = "ETU"
+        Mid(rivi, 38, 8) = "SK"
+        Mid(rivi, 49, 4) = "1720"
+        Mid(rivi, 55, 6) = "    44"
+        File.WriteAllLines(Path.Combine(hakemisto, "selolist.txt"), {"SELOLISTA", rivi})
+        F.Form2.Selopaivitys.PerformClick()
+        Assert.Equal({1720, 44}, {Perus(2).SELO, Perus(2).LKM})   ' PELAAJAA on selonsa mukaan pelaaja 2
+        Assert.Equal(1720, Tulos(1, 2).SELO)
+        Assert.Equal(1600, Perus(1).SELO)
+    End Sub
 End Class
