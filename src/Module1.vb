@@ -506,15 +506,25 @@ Public Module Module1
         If TAPA = -1 Then tulos = tulos3 Else tulos = kokotulos / 10
     End Sub
 
+    ''' <summary>Pelaajan pisteet kierroksilta 1..kierrosLaskuri; kutsuja pitää TULOS-tiedoston auki numerolla 8.</summary>
+    Public Function KierrostenPisteet(pelaaja As Integer) As Single
+        Dim tulos0 As String = "", tulos1 As String = ""
+        Dim tulos As Single
+        Dim kokotulos, tulos3, aste As Integer
+        For j As Integer = 1 To kierrosLaskuri
+            FileGet(8, tu, 1000 * j + pelaaja)
+            TeePisteet(tu.TULOS, tu.TYYPPI, tu.VASTUS, tulos0, tulos1, tulos, kokotulos, tulos3, aste)
+            KierrostenPisteet = KierrostenPisteet + tulos
+        Next j
+    End Function
+
     ''' <summary>Tilannetaulukko TULOKSET kierroksen kierrosLaskuri jälkeen (AjantasTulos näyttää sen).</summary>
     Public Sub TeeTilannetaulukko()
         Dim n As Integer = pelaajaLkm
         Dim pisteet(n) As Single
         Dim selo(n), ryhma(n) As Integer
         Dim nimi(n), seura(n) As String
-        Dim tulos0, tulos1 As String
-        Dim tulos As Single
-        Dim kokotulos, tulos3, aste, sija, edellinen As Integer
+        Dim sija, edellinen As Integer
 
         tiedPolku = hakemisto & "\KILPAILU." & tunnus
         FileOpen(10, tiedPolku, OpenMode.Random, , , Len(ki))
@@ -528,11 +538,7 @@ Public Module Module1
         For i As Integer = 1 To n
             FileGet(6, pe, i)
             ryhma(i) = pe.RYHNRO : nimi(i) = pe.NIMI : seura(i) = pe.SEURA
-            For j As Integer = 1 To kierrosLaskuri
-                FileGet(8, tu, 1000 * j + i)
-                TeePisteet(tu.TULOS, tu.TYYPPI, tu.VASTUS, tulos0, tulos1, tulos, kokotulos, tulos3, aste)
-                pisteet(i) = pisteet(i) + tulos
-            Next j
+            pisteet(i) = KierrostenPisteet(i)
             FileGet(8, tu, 1000 * (kierrosLaskuri + 1) + i)
             selo(i) = tu.SELO
         Next i

@@ -9,9 +9,7 @@ Public Class Vertailu
         Dim pisteet(pelaajaLkm) As Single
         Dim uselo(pelaajaLkm), ryhma(pelaajaLkm) As Integer
         Dim jarjestys As New List(Of Integer)
-        Dim tulos0, tulos1 As String
-        Dim tulos As Single
-        Dim kokotulos, tulos3, aste, i, j, p As Integer
+        Dim i, p As Integer
         Dim ryhmittain As Boolean = RadioButton1.Checked
 
         tiedPolku = hakemisto + "\" + "KILPAILU." + tunnus
@@ -28,11 +26,7 @@ Public Class Vertailu
         For i = 1 To pelaajaLkm
             FileGet(6, pe, i)
             ryhma(i) = pe.RYHNRO
-            For j = 1 To kierrosLaskuri
-                FileGet(8, tu, 1000 * j + i)
-                TeePisteet(tu.TULOS, tu.TYYPPI, tu.VASTUS, tulos0, tulos1, tulos, kokotulos, tulos3, aste)
-                pisteet(i) = pisteet(i) + tulos
-            Next j
+            pisteet(i) = KierrostenPisteet(i)
             ' Vahvuusluku kierroksen jälkeen on seuraavan kierroksen lähtöselo
             FileGet(8, tu, 1000 * (kierrosLaskuri + 1) + i)
             uselo(i) = tu.SELO
