@@ -3,7 +3,6 @@ Imports System.Drawing.Printing
 
 ''' <summary>
 ''' Yhteiset muuttujat, tietueet ja aliohjelmat, joita kaikki lomakkeet käyttävät.
-''' Tiedostojen rakenne: shared/FILES.md.
 ''' </summary>
 Public Module Module1
 

@@ -64,6 +64,7 @@ Public Module Apu
         If ajastin IsNot Nothing Then ajastin.Dispose()
         ajastin = New Timer With {.Interval = 20}
         ajastin.Start()
+        EtsiKayttoHakemisto()                  ' kuten Form1:n Load: ohjelman hakemisto
         hakemisto = Path.Combine(Path.GetTempPath(), "tasaselo-" & Guid.NewGuid().ToString("N"))
         tunnus = ""
         otsikko = ""
