@@ -332,9 +332,9 @@ Public Module Module1
         Else
             vapaat.Add(0)
         End If
-        ' Vapaakierros heikoimmalle, jolla paritus löytyy; väriehto on voimassa, jos sen kanssa löytyy jokin paritus
+        ' Väriehto on voimassa, jos sen kanssa löytyy jokin paritus
         For Each varap In vapaat
-            For Each varEhto As Boolean In {parienVariEhto, False}
+            For Each varEhto As Boolean In If(parienVariEhto, {True, False}, {False})
                 parit = New List(Of Integer())
                 If Parita(mukana.Where(Function(p) p <> varap).ToList(), tavanneet, tarve, varEhto, parit) Then Exit For
                 parit = Nothing
