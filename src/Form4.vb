@@ -13,12 +13,6 @@ Public Class Form4
         End If
 
         Label1.Text = ""
-        If kierrosLaskuri < kierrosMaara Then
-            ' Adding a round is offered only once the planned number of rounds has been reached.
-            LisataanKilpailuunUusiKierrosToolStripMenuItem.Enabled = False
-        Else
-            LisataanKilpailuunUusiKierrosToolStripMenuItem.Enabled = True
-        End If
 
         tiedPolku = hakemisto + "\" + "KILPAILU." + tunnus
         If File.Exists(tiedPolku) = True Then
@@ -38,6 +32,12 @@ Public Class Form4
             FileClose(10)
         Else
             MsgBox("Turnauksen tiedostoja ei ole vielä alustettu")
+        End If
+        If kierrosLaskuri < kierrosMaara Then
+            ' Adding a round is offered only once the planned number of rounds has been reached.
+            LisataanKilpailuunUusiKierrosToolStripMenuItem.Enabled = False
+        Else
+            LisataanKilpailuunUusiKierrosToolStripMenuItem.Enabled = True
         End If
 
         If kierrosLaskuri = 0 Then

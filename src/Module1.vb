@@ -217,9 +217,11 @@ Public Module Module1
         Next r
         FileClose(10)
 
+        ' TULOS ja PARIT: kierrokset 1..KIERM+2, jotta lisättävä kierros KIERM+1 on kokonaan
+        ' tiedostoissa, vaikka myöhään tulleet pelaajat ovat kasvattaneet pelaajaLkm:n
         tiedPolku = hakemisto & "\TULOS." & tunnus
         FileOpen(8, tiedPolku, OpenMode.Random, , , Len(tu))
-        For r = 1 To kierrosMaara + 1
+        For r = 1 To kierrosMaara + 2
             For i = 1 To n + 11
                 tu.KR = r : tu.TYYPPI = 1 : tu.VARI = 0 : tu.VASTUS = 0 : tu.TULOS = -10 : tu.SELO = 0
                 If r = 1 And i <= n Then tu.SELO = selo(i)
@@ -230,7 +232,7 @@ Public Module Module1
 
         tiedPolku = hakemisto & "\PARIT." & tunnus
         FileOpen(9, tiedPolku, OpenMode.Random, , , Len(pa))
-        For r = 1 To kierrosMaara + 1
+        For r = 1 To kierrosMaara + 2
             For i = 1 To (n + 10) / 2 + 1
                 pa.KIERROS = r : pa.NRO = i : pa.VALKEA = 0 : pa.MUSTA = 0
                 FilePut(9, pa, 1000 * r + i)

@@ -101,4 +101,31 @@ Public Class ParitusTestit
         Assert.Equal({4, 3}, {Kilpailu(20).KR, Kilpailu(4).KPLKM})
         Assert.NotEqual(0, Tulos(4, 1).VASTUS)
     End Sub
+
+    <Fact>
+    Public Sub LisakierrosUudenKaynnistyksenJalkeenMyohaisenPelaajanKanssa()
+        Turnaus(3, 2000, 1900, 1800, 1700, 1600, 1500)
+        SeuraavaKierros()
+        Tulokset("1-0", "½-½", "0-1")
+        Vastaa(Sub(lomake As Form)
+                   Dim u = CType(lomake, Form6)
+                   u.TextBox1.Text = "MYOHAINEN" : u.TextBox2.Text = "ETU" : u.TextBox3.Text = "SK"
+                   u.TextBox4.Text = "1650" : u.TextBox5.Text = "5" : u.TextBox7.Text = "1"
+                   u.Button2.PerformClick()
+                   u.Button3.PerformClick()
+               End Sub)
+        F.Form3.UusiPelaajaToolStripMenuItem.PerformClick()
+        For kierros As Integer = 2 To 3
+            SeuraavaKierros()
+            Tulokset("1-0", "½-½", "0-1")
+        Next
+        F.Form3.Close()
+        kierrosLaskuri = 0                              ' kuten ohjelman uuden käynnistyksen jälkeen
+        F.Form4.Show()
+        Assert.True(F.Form4.LisataanKilpailuunUusiKierrosToolStripMenuItem.Enabled)
+        F.Form4.LisataanKilpailuunUusiKierrosToolStripMenuItem.PerformClick()
+        Assert.Equal(4, Kilpailu(20).KIERM)
+        SeuraavaKierros()
+        Assert.Equal({4, 3}, {Kilpailu(20).KR, Kilpailu(4).KPLKM})
+    End Sub
 End Class
