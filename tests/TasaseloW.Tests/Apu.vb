@@ -112,6 +112,18 @@ Public Module Apu
         F.Form2.TiedostojenLuontiToolStripMenuItem.PerformClick()
     End Sub
 
+    ''' <summary>Myöhäinen pelaaja (selo 1650, ryhmä 1) Form3:n Uusi pelaaja -valinnalla (Form6).</summary>
+    Public Sub UusiPelaaja()
+        Vastaa(Sub(lomake As Form)
+                   Dim u = CType(lomake, Form6)
+                   u.TextBox1.Text = "MYOHAINEN" : u.TextBox2.Text = "ETU" : u.TextBox3.Text = "SK"
+                   u.TextBox4.Text = "1650" : u.TextBox5.Text = "5" : u.TextBox7.Text = "1"
+                   u.Button2.PerformClick()
+                   u.Button3.PerformClick()
+               End Sub)
+        F.Form3.UusiPelaajaToolStripMenuItem.PerformClick()
+    End Sub
+
     ''' <summary>Kierroksen kierrosLaskuri TULOS-tietue pelaajalle.</summary>
     Public Function Tulos(kierros As Integer, pelaaja As Integer) As TYP8
         FileOpen(8, hakemisto & "\TULOS." & tunnus, OpenMode.Random, , , Len(tu))

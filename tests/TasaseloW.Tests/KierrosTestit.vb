@@ -21,14 +21,7 @@ Public Class KierrosTestit
         F.Form3.HuilaavatToolStripMenuItem.PerformClick()
         Vastaa(Merkitse(2))
         F.Form3.KeskeyttaneetToolStripMenuItem.PerformClick()
-        Vastaa(Sub(lomake As Form)
-                   Dim u = CType(lomake, Form6)
-                   u.TextBox1.Text = "MYOHAINEN" : u.TextBox2.Text = "ETU" : u.TextBox3.Text = "SK"
-                   u.TextBox4.Text = "1650" : u.TextBox5.Text = "5" : u.TextBox7.Text = "1"
-                   u.Button2.PerformClick()
-                   u.Button3.PerformClick()
-               End Sub)
-        F.Form3.UusiPelaajaToolStripMenuItem.PerformClick()
+        UusiPelaaja()
         Assert.Equal({3, -3}, {Tulos(1, 4).TYYPPI, Tulos(1, 4).TULOS})
         Assert.Equal(2, Tulos(3, 3).TYYPPI)
 

@@ -107,14 +107,7 @@ Public Class ParitusTestit
         Turnaus(3, 2000, 1900, 1800, 1700, 1600, 1500)
         SeuraavaKierros()
         Tulokset("1-0", "½-½", "0-1")
-        Vastaa(Sub(lomake As Form)
-                   Dim u = CType(lomake, Form6)
-                   u.TextBox1.Text = "MYOHAINEN" : u.TextBox2.Text = "ETU" : u.TextBox3.Text = "SK"
-                   u.TextBox4.Text = "1650" : u.TextBox5.Text = "5" : u.TextBox7.Text = "1"
-                   u.Button2.PerformClick()
-                   u.Button3.PerformClick()
-               End Sub)
-        F.Form3.UusiPelaajaToolStripMenuItem.PerformClick()
+        UusiPelaaja()
         For kierros As Integer = 2 To 3
             SeuraavaKierros()
             Tulokset("1-0", "½-½", "0-1")
