@@ -178,6 +178,8 @@ Public Class Form2
                     tanaNimi = tanaNimi.Trim & " " & tiedoston2nimi.Substring(37, 8)
                     tanaNimi = tanaNimi.ToUpper
                     If tiedoston1nimi = tanaNimi Then
+                        ' A line may end before the count or the flag; padding blanks the missing columns.
+                        tiedoston2nimi = tiedoston2nimi.PadRight(63)
                         tanaSelo = tiedoston2nimi.Substring(48, 4)
                         tanaLisenssi = tiedoston2nimi.Substring(54, 6)
                         lut = tiedoston2nimi.Substring(62, 1)
