@@ -37,8 +37,8 @@ Public Class TeeRyhmat
 
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' ryhma holds eleven bounds, so at most ten rows can be marked.
-        Dim ryhma(10) As Integer, ir As Integer, kor As Integer
+        ' ryhma holds one bound for each marked row and one for the last group.
+        Dim ryhma(ListBox1.SelectedItems.Count) As Integer, ir As Integer, kor As Integer
         Dim waste(10) As String
 
         ir = ListBox1.SelectedItems.Count + 1
