@@ -12,7 +12,7 @@ Public Class Form6
         FileClose(10)
         tiedPolku = hakemisto + "\PERUS." + tunnus
         ' File 6 stays open while the form is shown, because Button2_Click writes to it.
-        ' Button3_Click closes it.
+        ' Closing the form, by Button3_Click or the window's close box, closes it.
         FileOpen(6, tiedPolku, OpenMode.Random, OpenAccess.Default, OpenShare.Default, Len(pe))
         Dim rivi As String
         Label8.Text = " "
@@ -49,6 +49,7 @@ Public Class Form6
         Dim etunimi As String
         Dim sukunimi As String
         Dim indeksi As Integer
+        If ListBox1.SelectedIndex < 0 Then Exit Sub
         rivi151 = ListBox1.SelectedItem
         paivRiviIndeksi = ListBox1.SelectedIndex
         pelnimi = Mid(rivi151, 5, 25)
@@ -223,8 +224,10 @@ Public Class Form6
         Next
     End Sub
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        Me.Close()
+    End Sub
+    Private Sub Form6_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Button1.Enabled = True
         FileClose(6)
-        Me.Close()
     End Sub
 End Class

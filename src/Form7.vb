@@ -102,10 +102,13 @@ Public Class Form7
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Form7_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Button1.Enabled = True
-        ' Both files stay open from Load until this button closes them.
+        ' Both files stay open from Load until the form closes, by Button2 or the window's close box.
         FileClose(6)
         FileClose(8)
-        Me.Close()
     End Sub
 End Class

@@ -1,13 +1,13 @@
 ''' <summary>Form3, kierroskohtaiset toimenpiteet.</summary>
 Public Class KierrosTestit
 
-    ''' <summary>Form7:n valinta: pelaajan rivi, OK ja Palaa.</summary>
-    Private Function Merkitse(rivi As Integer) As Action(Of Form)
+    ''' <summary>Form7:n valinta: pelaajan rivi, OK ja Palaa (tai ikkunan sulkeminen).</summary>
+    Private Function Merkitse(rivi As Integer, Optional palaa As Boolean = True) As Action(Of Form)
         Return Sub(lomake As Form)
                    Dim m = CType(lomake, Form7)
                    m.ListBox1.SelectedIndex = rivi
                    m.Button1.PerformClick()
-                   m.Button2.PerformClick()
+                   If palaa Then m.Button2.PerformClick() Else lomake.Close()
                End Sub
     End Function
 
@@ -17,7 +17,7 @@ Public Class KierrosTestit
         F.Form3.Show()
         Assert.Equal("Kierros 0", F.Form3.Label1.Text)
         Assert.True(F.Form3.PelaajamuutoksetToolStripMenuItem.Enabled)
-        Vastaa(Merkitse(3))
+        Vastaa(Merkitse(3, False))           ' suljettu ikkunan sulkimella, ei Palaa-painikkeella
         F.Form3.HuilaavatToolStripMenuItem.PerformClick()
         Vastaa(Merkitse(2))
         F.Form3.KeskeyttaneetToolStripMenuItem.PerformClick()
