@@ -16,8 +16,8 @@ Public Class Dialog1
         hakemisto = TextBox4.Text
         TalletaKayttoHakemisto()
         Dim msgteksti As String
-        ' 0 means every creation step succeeded. Any other value skips writing the tournament
-        ' record.
+        ' 0 means every creation step succeeded. Any other value skips creating the tournament
+        ' file and writing its record.
         Dim luontiOk As Integer = 0
         If tunnus = "" Or hakemisto = "" Or otsikko = "" Or kiermax = "" Or kierrosMaara < 3 Or kierrosMaara > 15 Then
             msgteksti = "Anna uudelle turnaukselle kaikki tiedot"
@@ -51,8 +51,8 @@ Public Class Dialog1
         tiedPolku = hakemisto & "\" & "KILPAILU" & "." & tunnus
         If System.IO.File.Exists(tiedPolku) = True Then
             MsgBox("Turnaustiedosto " & tiedPolku & " on jo olemassa") : luontiOk = 4
-        Else
-            'Turnaustiedoston luonti
+        ElseIf luontiOk = 0 Then
+            'Turnaustiedoston luonti, vain jos aiemmat vaiheet onnistuivat
             Try
                 tiedPolku = hakemisto & "\" & "KILPAILU" & "." & tunnus
                 ' The record length must equal Len(ki) so FilePut writes whole records of that
@@ -90,7 +90,8 @@ Public Class Dialog1
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         folderBrowserDialog1 = New FolderBrowserDialog
         Dim result As DialogResult = folderBrowserDialog1.ShowDialog()
-        ' Cancelling leaves SelectedPath empty, which then fails the missing-data check on OK.
+        ' Cancelling keeps the directory shown before.
+        If result <> DialogResult.OK Then Exit Sub
         hakemisto = folderBrowserDialog1.SelectedPath
         TextBox4.Text = hakemisto
     End Sub

@@ -54,12 +54,20 @@ Public Class PerustoimetTestit
     End Sub
 
     <Fact>
-    Public Sub PuuttuvaTietoTaiKierrosmaaraVirheellinenEiLuoMitaan()
+    Public Sub PuuttuvaTietoVirheellinenKierrosmaaraTaiVarattuTunnusEiLuoMitaan()
         Perustiedot("", "5")
         Assert.Contains("Anna uudelle turnaukselle kaikki tiedot", Viestit.Last())
         Perustiedot("ABC", "16")
         Assert.Contains("Kierrosmäärä pitää olla välillä 3-15", Viestit.Last())
         Assert.False(Directory.Exists(hakemisto) AndAlso Directory.GetFiles(hakemisto).Any())
+
+        Directory.CreateDirectory(hakemisto)
+        File.WriteAllText(Path.Combine(hakemisto, "PELAAJAT.ABC"), "")
+        Perustiedot("ABC")
+        Assert.Equal("Anna turnaukselle uusi tunnus", Viestit.Last())
+        Assert.False(File.Exists(Path.Combine(hakemisto, "KILPAILU.ABC")))
+        Perustiedot("XYZ")
+        Assert.Equal(5, Kilpailu(20).KIERM)
     End Sub
 
     <Fact>
