@@ -56,23 +56,46 @@ Public Class TiedostotTestit
         F.Form2.TiedostojenLuontiToolStripMenuItem.PerformClick()   ' ei muodostettu uudestaan
         Assert.Equal(1, Perus(12).RYHNRO)
         Assert.Equal("B", KIRJ(Perus(13).RYHNRO))
+
+        F.Form2.RyhmäkootToolStripMenuItem.PerformClick()
+        For rivi As Integer = 1 To 21 Step 2         ' yksitoista merkittyä riviä: kaksitoista ryhmää
+            F.TeeRyhmat.ListBox1.SetSelected(rivi, True)
+        Next
+        F.TeeRyhmat.Button1.PerformClick()
+        Assert.Equal({1, 2, 2, 11, 12, 12}, {2, 3, 4, 22, 23, 25}.Select(Function(p) Perus(p).RYHNRO))
     End Sub
 
     <Fact>
     Public Sub PelaajatietojenKorjausPaivittaaPerusJaTulos()
         Turnaus(5, 1500, 1600)
         F.Form4.Show()
+        Dim paivitaKaytossa As Boolean = True
         Vastaa(Sub(lomake As Form)
                    Dim k = CType(lomake, Form6)
                    k.ListBox1.SelectedIndex = 1
                    k.Button1.PerformClick()
                    k.TextBox4.Text = "1555"
                    k.Button2.PerformClick()
-                   k.Button3.PerformClick()
+                   k.ListBox1.ClearSelected()
+                   k.Button1.PerformClick()          ' Siirrä ilman valittua riviä ei ota Päivitä-painiketta käyttöön
+                   paivitaKaytossa = k.Button2.Enabled
+                   lomake.Close()                    ' ikkunan sulkimella, ei Palaa-painikkeella
                End Sub)
         F.Form4.PelaajatietojenKorjausToolStripMenuItem.PerformClick()
         Assert.Equal(1555, Perus(2).SELO)
         Assert.Equal(1555, Tulos(1, 2).SELO)
+        Assert.False(paivitaKaytossa)
+
+        Vastaa(Sub(lomake As Form)
+                   Dim k = CType(lomake, Form6)
+                   k.ListBox1.SelectedIndex = 0
+                   k.Button1.PerformClick()
+                   k.TextBox4.Text = "1580"
+                   k.Button2.PerformClick()
+                   k.Button3.PerformClick()
+               End Sub)
+        F.Form4.PelaajatietojenKorjausToolStripMenuItem.PerformClick()   ' avautuu uudestaan
+        Assert.Equal(1580, Perus(1).SELO)
     End Sub
 
     <Fact>
@@ -84,7 +107,7 @@ Public Class TiedostotTestit
         Mid(rivi, 38, 8) = "SK"
         Mid(rivi, 49, 4) = "1720"
         Mid(rivi, 55, 6) = "    44"
-        File.WriteAllLines(Path.Combine(hakemisto, "selolist.txt"), {"SELOLISTA", rivi})
+        File.WriteAllLines(Path.Combine(hakemisto, "selolist.txt"), {"SELOLISTA", rivi.TrimEnd})   ' rivi päättyy selopeleihin
         F.Form2.Selopaivitys.PerformClick()
         Assert.Equal({1720, 44}, {Perus(2).SELO, Perus(2).LKM})   ' PELAAJAA on selonsa mukaan pelaaja 2
         Assert.Equal(1720, Tulos(1, 2).SELO)
