@@ -27,8 +27,9 @@ Public Class ParametrienAntaminen
     End Sub
 
     Private Sub ComboBox1_TextChanged(sender As Object, e As EventArgs) Handles ComboBox1.TextChanged
-        ' Val gives 0 for non-numeric text, which OK rejects as out of range.
-        skerroin = CInt(Val(ComboBox1.Text))
+        ' Val gives 0 for non-numeric text, and a number beyond 0-301 is cut to 0 or 301, so
+        ' that no length of input overflows the Integer; OK rejects all of them as out of range.
+        skerroin = CInt(Math.Max(0, Math.Min(Val(ComboBox1.Text), 301)))
     End Sub
 
     ''' <summary>

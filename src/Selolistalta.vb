@@ -50,9 +50,9 @@ Public Class Selolistalta
                 ListBox1.Items.Add(seloList(inx))
                 jnx = jnx + 1
             End If
-            ' The check runs after adding a row, so the search stops once the match count passes
+            ' The check runs after adding a row, so the search stops once the match count reaches
             ' 100.
-            If jnx > 100 Then            'varmuuden vuoksi vältytään runsaalta etäalasta 
+            If jnx >= 100 Then            'varmuuden vuoksi vältytään runsaalta etäalasta 
                 MsgBox("Vain sata ensimmäistä" + vbCrLf + " ehdot täyttävää näytetään")
                 Exit Sub
             End If

@@ -112,6 +112,8 @@ Public Class Tulostus
         Else
             e.HasMorePages = False
         End If
+        fontToPrint.Dispose()
+        formatToPrint.Dispose()
 
     End Sub
 End Class
