@@ -34,6 +34,8 @@ Public Class Form6
                 ListBox1.Items.Add(pelaajaList(i))
             Next i
             Label8.Text = "Valitse pelaaja ja paina Siirrä," + vbCrLf + "jolloin tiedot siirtyvät" + vbCrLf + "alla oleviin päivityskenttin"
+            ' Päivitä waits for Siirrä, which sets the player number and row it writes.
+            Button2.Enabled = False
         End If
         If Form6Param = "lisays" Then
             ' In lisays mode the list stays empty, so Siirrä has nothing to pick.

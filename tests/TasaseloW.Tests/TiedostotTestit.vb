@@ -72,13 +72,14 @@ Public Class TiedostotTestit
         Dim paivitaKaytossa As Boolean = True
         Vastaa(Sub(lomake As Form)
                    Dim k = CType(lomake, Form6)
+                   Dim alussa = k.Button2.Enabled
                    k.ListBox1.SelectedIndex = 1
                    k.Button1.PerformClick()
                    k.TextBox4.Text = "1555"
                    k.Button2.PerformClick()
                    k.ListBox1.ClearSelected()
                    k.Button1.PerformClick()          ' Siirrä ilman valittua riviä ei ota Päivitä-painiketta käyttöön
-                   paivitaKaytossa = k.Button2.Enabled
+                   paivitaKaytossa = alussa Or k.Button2.Enabled   ' Päivitä vasta Siirrän jälkeen
                    lomake.Close()                    ' ikkunan sulkimella, ei Palaa-painikkeella
                End Sub)
         F.Form4.PelaajatietojenKorjausToolStripMenuItem.PerformClick()
