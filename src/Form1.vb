@@ -57,7 +57,7 @@ Public Class Form1
                 TextBox2.Enabled = False
                 Button3.Enabled = False
                 Form2.PerustiedotToolStripMenuItem.Enabled = False
-                Form2.ToolStripMenuItem1.Enabled = False
+                Form2.PelaajatiedotKopioidaanToolStripMenuItem.Enabled = False
             End If
             ' Jos perustiedot on annettu, niin käyttäjän ei pidä voida muuttaa niitä 
             If File.Exists(hakemisto & "\PERUS." & tunnus) Then

@@ -27,7 +27,7 @@ Partial Class Form2
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.PerustiedotToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.IlmoittautuminenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PelaajatiedotKopioidaanToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SelolistaltaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.KysellenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PelaajatietojenSelausToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -71,16 +71,16 @@ Partial Class Form2
         '
         'IlmoittautuminenToolStripMenuItem
         '
-        Me.IlmoittautuminenToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.SelolistaltaToolStripMenuItem, Me.KysellenToolStripMenuItem, Me.PelaajatietojenSelausToolStripMenuItem, Me.Selopaivitys, Me.TurnauksenUusiAloitusToolStripMenuItem})
+        Me.IlmoittautuminenToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PelaajatiedotKopioidaanToolStripMenuItem, Me.SelolistaltaToolStripMenuItem, Me.KysellenToolStripMenuItem, Me.PelaajatietojenSelausToolStripMenuItem, Me.Selopaivitys, Me.TurnauksenUusiAloitusToolStripMenuItem})
         Me.IlmoittautuminenToolStripMenuItem.Name = "IlmoittautuminenToolStripMenuItem"
         Me.IlmoittautuminenToolStripMenuItem.Size = New System.Drawing.Size(126, 20)
         Me.IlmoittautuminenToolStripMenuItem.Text = "Ilmoittautuminen..."
         '
-        'ToolStripMenuItem1
+        'PelaajatiedotKopioidaanToolStripMenuItem
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(218, 22)
-        Me.ToolStripMenuItem1.Text = "Pelaajatiedot kopioidaan..."
+        Me.PelaajatiedotKopioidaanToolStripMenuItem.Name = "PelaajatiedotKopioidaanToolStripMenuItem"
+        Me.PelaajatiedotKopioidaanToolStripMenuItem.Size = New System.Drawing.Size(218, 22)
+        Me.PelaajatiedotKopioidaanToolStripMenuItem.Text = "Pelaajatiedot kopioidaan..."
         '
         'SelolistaltaToolStripMenuItem
         '
@@ -181,7 +181,7 @@ Partial Class Form2
     Friend WithEvents ParametritToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents Label1 As Label
     Friend WithEvents Label2 As Label
-    Friend WithEvents ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents PelaajatiedotKopioidaanToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents RyhmäkootToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents TurnauksenUusiAloitusToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents Selopaivitys As ToolStripMenuItem

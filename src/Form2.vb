@@ -67,8 +67,8 @@ Public Class Form2
         TeeSeloRajat()
 
     End Sub
-    Private Sub ToolSripMenuItem1_Click(sender As Object, e As EventArgs) _
-        Handles ToolStripMenuItem1.Click
+    Private Sub PelaajatiedotKopioidaanToolStripMenuItem_Click(sender As Object, e As EventArgs) _
+        Handles PelaajatiedotKopioidaanToolStripMenuItem.Click
 
         Label2.Text = ""
 
@@ -132,7 +132,7 @@ Public Class Form2
                     ' that, copying is disabled and the other two registration items are enabled.
                     File.Delete(tiedPolku)
 
-                    ToolStripMenuItem1.Enabled = False
+                    PelaajatiedotKopioidaanToolStripMenuItem.Enabled = False
 
                     SelolistaltaToolStripMenuItem.Enabled = True
                     KysellenToolStripMenuItem.Enabled = True

@@ -34,7 +34,7 @@ Partial Class Form4
         Me.VertailulistaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.KilpailunLopputuloksetToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.TiedostojenVarmuuskopioinnitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.VientiMuisttikulleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.VientiMuistitikulleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HakuMuistitikultaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -117,17 +117,17 @@ Partial Class Form4
         '
         'TiedostojenVarmuuskopioinnitToolStripMenuItem
         '
-        Me.TiedostojenVarmuuskopioinnitToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VientiMuisttikulleToolStripMenuItem, Me.HakuMuistitikultaToolStripMenuItem})
+        Me.TiedostojenVarmuuskopioinnitToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VientiMuistitikulleToolStripMenuItem, Me.HakuMuistitikultaToolStripMenuItem})
         Me.TiedostojenVarmuuskopioinnitToolStripMenuItem.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TiedostojenVarmuuskopioinnitToolStripMenuItem.Name = "TiedostojenVarmuuskopioinnitToolStripMenuItem"
         Me.TiedostojenVarmuuskopioinnitToolStripMenuItem.Size = New System.Drawing.Size(207, 21)
         Me.TiedostojenVarmuuskopioinnitToolStripMenuItem.Text = "Tiedostojen varmuuskopioinnit..."
         '
-        'VientiMuisttikulleToolStripMenuItem
+        'VientiMuistitikulleToolStripMenuItem
         '
-        Me.VientiMuisttikulleToolStripMenuItem.Name = "VientiMuisttikulleToolStripMenuItem"
-        Me.VientiMuisttikulleToolStripMenuItem.Size = New System.Drawing.Size(186, 22)
-        Me.VientiMuisttikulleToolStripMenuItem.Text = "Vienti muistikulle..."
+        Me.VientiMuistitikulleToolStripMenuItem.Name = "VientiMuistitikulleToolStripMenuItem"
+        Me.VientiMuistitikulleToolStripMenuItem.Size = New System.Drawing.Size(186, 22)
+        Me.VientiMuistitikulleToolStripMenuItem.Text = "Vienti muistikulle..."
         '
         'HakuMuistitikultaToolStripMenuItem
         '
@@ -179,7 +179,7 @@ Partial Class Form4
     Friend WithEvents AikaisemmanKierroksenTuloksenKorjausToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents LopputuloksetToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents TiedostojenVarmuuskopioinnitToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents VientiMuisttikulleToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents VientiMuistitikulleToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents HakuMuistitikultaToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents Button1 As Button
     Friend WithEvents VertailulistaToolStripMenuItem As ToolStripMenuItem

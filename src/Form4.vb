@@ -342,7 +342,7 @@ Public Class Form4
 
     Private folderBrowserDialog1 As FolderBrowserDialog
 
-    Private Sub VientiMuisttikulleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VientiMuisttikulleToolStripMenuItem.Click
+    Private Sub VientiMuistitikulleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VientiMuistitikulleToolStripMenuItem.Click
         Dim kohde As String
         Dim lkm As Integer = 0
 

@@ -49,7 +49,7 @@ Public Class ParametrienAntaminen
             testaus = True
         Else
             testaus = False
-            Form2.ToolStripMenuItem1.Enabled = False ' käyttöliittymä palautetaan
+            Form2.PelaajatiedotKopioidaanToolStripMenuItem.Enabled = False ' käyttöliittymä palautetaan
             ' normaaliasetuksille, jolloin pelaajien tietojen kopiointi ja tuloksien viennin laajentaminen kaikille suljetaan
         End If
 

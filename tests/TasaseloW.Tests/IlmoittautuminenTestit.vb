@@ -45,7 +45,7 @@ Public Class IlmoittautuminenTestit
         LuePelaajat()
         Ilmoita("Virtanen", "Matti", "TammerSK", 1850, 120)
         F.Form2.Show()
-        F.Form2.ToolStripMenuItem1.PerformClick()
+        F.Form2.PelaajatiedotKopioidaanToolStripMenuItem.PerformClick()
         Dim k = F.PelaajatietojenKopiointi
         k.TextBox1.Text = "VAN"
         k.Button1.PerformClick()

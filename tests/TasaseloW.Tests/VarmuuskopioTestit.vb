@@ -10,10 +10,10 @@ Public Class VarmuuskopioTestit
         Directory.CreateDirectory(tikku)
         F.Form4.Show()
         Vastaa(CObj(Nothing))                           ' peruutus ei vie mitään
-        F.Form4.VientiMuisttikulleToolStripMenuItem.PerformClick()
+        F.Form4.VientiMuistitikulleToolStripMenuItem.PerformClick()
         Assert.Empty(Directory.GetFiles(tikku))
         Vastaa(tikku)
-        F.Form4.VientiMuisttikulleToolStripMenuItem.PerformClick()
+        F.Form4.VientiMuistitikulleToolStripMenuItem.PerformClick()
         Assert.Contains("6 kpl", Viestit.Last())   ' PELAAJAT, KILPAILU, PERUS, TULOS, PARIT, TULOKSET
         Dim viedyt = Directory.GetFiles(tikku).ToDictionary(Function(t) Path.GetFileName(t), Function(t) File.ReadAllBytes(t))
 
