@@ -39,7 +39,7 @@ Public Class AjantasTulos
     Timer1.Enabled = True
   End Sub
   '--------------------------------------
-  Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Palaa.Click
+  Private Sub Palaa_Click(sender As Object, e As EventArgs) Handles Palaa.Click
     ' Stopping the timer first keeps ticks from running while the form closes.
     Timer1.Enabled = False
     Close()
@@ -103,7 +103,7 @@ Public Class AjantasTulos
     End If
   End Sub
   '---------------------------------------------
-  Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click
+  Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
     vieritys = False
   End Sub
   '----------------------------------------------

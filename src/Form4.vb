@@ -337,9 +337,6 @@ Public Class Form4
 
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs)
-    End Sub
-
     Private folderBrowserDialog1 As FolderBrowserDialog
 
     Private Sub VientiMuistitikulleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VientiMuistitikulleToolStripMenuItem.Click

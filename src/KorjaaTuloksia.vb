@@ -4,7 +4,7 @@ Public Class KorjaaTuloksia
     Dim KR As Integer
     Dim korpar(,) As Integer
 
-    Public Sub KorjaTuloksia_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Public Sub KorjaaTuloksia_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DataGridView1.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         GroupBox1.Anchor = AnchorStyles.Bottom
         ' *** Otsikko ja kierrosnumero ***
