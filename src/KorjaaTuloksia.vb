@@ -36,17 +36,17 @@ Public Class KorjaaTuloksia
         Next
         FileClose(9)
         For I As Integer = 1 To KP
-            Dim jarj As Integer
-            Dim tnimi, v1nimi, v2nimi As String
-            Dim v1ykk, v2ykk As Integer
-            jarj = korpar(I - 1, 0)
-            v1ykk = korpar(I - 1, 1)
-            FileGet(6, pe, jarj)
-            v1nimi = pe.NIMI
-            FileGet(6, pe, v1ykk)
-            v2nimi = pe.NIMI
+            Dim valkea As Integer
+            Dim pelaajatunniste, valkeanNimi, mustanNimi As String
+            Dim musta As Integer
+            valkea = korpar(I - 1, 0)
+            musta = korpar(I - 1, 1)
+            FileGet(6, pe, valkea)
+            valkeanNimi = pe.NIMI
+            FileGet(6, pe, musta)
+            mustanNimi = pe.NIMI
             ' Haetaan tulos
-            FileGet(8, tu, 1000 * KR + jarj)
+            FileGet(8, tu, 1000 * KR + valkea)
             Dim tultkst As String
             If tu.TULOS = 10 Then
                 tultkst = "1-0"
@@ -65,12 +65,12 @@ Public Class KorjaaTuloksia
             Else
                 tultkst = ""
             End If
-            Dim siirtop As String
+            Dim tulosrivitunniste As String
             ' The number shown is the grid position, not pa.NRO.
-            siirtop = String.Format("{0,2}", I)
-            tnimi = String.Format("{0,3}", jarj) & " " & v1nimi & "  -  "
-            tnimi = tnimi & String.Format("{0,3}", v1ykk) & " " & v2nimi
-            DataGridView1.Rows.Add(siirtop, tnimi, tultkst)
+            tulosrivitunniste = String.Format("{0,2}", I)
+            pelaajatunniste = String.Format("{0,3}", valkea) & " " & valkeanNimi & "  -  "
+            pelaajatunniste = pelaajatunniste & String.Format("{0,3}", musta) & " " & mustanNimi
+            DataGridView1.Rows.Add(tulosrivitunniste, pelaajatunniste, tultkst)
         Next I    ' parin numero
         FileClose(6)
         FileClose(8)
@@ -197,26 +197,26 @@ Public Class KorjaaTuloksia
     End Sub
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
-        Dim vanpitni As Integer
+        Dim vaihto As Integer
         ' The swap changes only korpar and the grid text. The result cell is kept as it is, so
         ' "1-0" now credits the new white player. Nothing is written until Tallenna is pressed.
-        vanpitni = korpar(valitturivi, 0)
+        vaihto = korpar(valitturivi, 0)
         korpar(valitturivi, 0) = korpar(valitturivi, 1)
-        korpar(valitturivi, 1) = vanpitni
-        Dim v1pitni, v2pitni, tnimi As String
-        Dim vapito1, mupito2 As Integer
-        vapito1 = korpar(valitturivi, 0)
-        mupito2 = korpar(valitturivi, 1)
+        korpar(valitturivi, 1) = vaihto
+        Dim valkeanNimi, mustanNimi, pelaajatunniste As String
+        Dim valkea, musta As Integer
+        valkea = korpar(valitturivi, 0)
+        musta = korpar(valitturivi, 1)
         tiedPolku = hakemisto & "\PERUS." & tunnus
         FileOpen(6, tiedPolku, OpenMode.Random, , , Len(pe))
-        FileGet(6, pe, vapito1)
-        v1pitni = pe.NIMI
-        FileGet(6, pe, mupito2)
-        v2pitni = pe.NIMI
+        FileGet(6, pe, valkea)
+        valkeanNimi = pe.NIMI
+        FileGet(6, pe, musta)
+        mustanNimi = pe.NIMI
         FileClose(6)
-        tnimi = String.Format("{0,3}", vapito1) & " " & v1pitni & "  -  "
-        tnimi = tnimi & String.Format("{0,3}", mupito2) & " " & v2pitni
-        DataGridView1(1, valitturivi).Value = tnimi
+        pelaajatunniste = String.Format("{0,3}", valkea) & " " & valkeanNimi & "  -  "
+        pelaajatunniste = pelaajatunniste & String.Format("{0,3}", musta) & " " & mustanNimi
+        DataGridView1(1, valitturivi).Value = pelaajatunniste
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
