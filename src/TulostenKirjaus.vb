@@ -5,7 +5,7 @@ Public Class TulostenKirjaus
 
     Sub TulostenKirjaus_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim tulosrivitunniste, pelaajatunniste, uusitulos As String
-        Dim nimijono, parinNumeroJono, parinNumero2Jono As String
+        Dim nimijono, pelaaja1Jono, pelaaja2Jono As String
         Dim Pelaaja1, Pelaaja2 As Integer
         Dim SeKohta, SeKohta1, SeKohta2 As Integer
 
@@ -73,20 +73,20 @@ Public Class TulostenKirjaus
             ' name, and one longer than the whole width makes Insert throw.
             nimijono = pe.NIMI + Space(6)
             SeKohta = Len(nimijono)
-            parinNumeroJono = Trim(pe.SEURA)
-            SeKohta1 = Len(parinNumeroJono)
-            nimijono = nimijono.Insert(SeKohta - SeKohta1, parinNumeroJono)
-            parinNumeroJono = nimijono.Substring(0, SeKohta)
+            pelaaja1Jono = Trim(pe.SEURA)
+            SeKohta1 = Len(pelaaja1Jono)
+            nimijono = nimijono.Insert(SeKohta - SeKohta1, pelaaja1Jono)
+            pelaaja1Jono = nimijono.Substring(0, SeKohta)
             '--------------------------------------------------------------------------------------------------------
             'Haetaan 2 pelaajan nimitiedot nimijonoon ja talletetaan näyttöä varten muuttujaan
             FileGet(6, pe, Pelaaja2)
             nimijono = pe.NIMI + Space(6)
-            parinNumero2Jono = Trim(pe.SEURA)
-            SeKohta2 = Len(parinNumero2Jono)
+            pelaaja2Jono = Trim(pe.SEURA)
+            SeKohta2 = Len(pelaaja2Jono)
             ' Player 2 reuses player 1's width SeKohta so both columns line up; this holds only
             ' while every NIMI has the same length.
-            nimijono = nimijono.Insert(SeKohta - SeKohta2, parinNumero2Jono)
-            parinNumero2Jono = nimijono.Substring(0, SeKohta)
+            nimijono = nimijono.Insert(SeKohta - SeKohta2, pelaaja2Jono)
+            pelaaja2Jono = nimijono.Substring(0, SeKohta)
             '-------------------------------------------------------------------------------------------------------
             'Haetaan kierroksen tulokset
             FileGet(8, tu, 1000 * kierros + Pelaaja1)
@@ -114,8 +114,8 @@ Public Class TulostenKirjaus
             tulosrivitunniste = String.Format("{0,2}", j)
 
             'Pelaajat kiinnitetään muotoilujonoksi yhdeksi stringiksi.
-            pelaajatunniste = String.Format("{0,3}", Pelaaja1) + " " + parinNumeroJono + "  - "
-            pelaajatunniste = pelaajatunniste + String.Format("{0,3}", Pelaaja2) + " " + parinNumero2Jono
+            pelaajatunniste = String.Format("{0,3}", Pelaaja1) + " " + pelaaja1Jono + "  - "
+            pelaajatunniste = pelaajatunniste + String.Format("{0,3}", Pelaaja2) + " " + pelaaja2Jono
             DataGridView1.Rows.Add(New Object() {tulosrivitunniste, pelaajatunniste, uusitulos})
 
         Next
@@ -352,7 +352,7 @@ Public Class TulostenKirjaus
         kirjausPelaaja1 = korpar(valittuRivi, 0)
         kirjausPelaaja2 = korpar(valittuRivi, 1)
 
-        Dim nimijono, parinNumeroJono, parinNumero2Jono As String
+        Dim nimijono, pelaaja1Jono, pelaaja2Jono As String
         Dim pelaajatunniste As String
         Dim SeKohta, SeKohta1, SeKohta2 As Integer
 
@@ -365,24 +365,24 @@ Public Class TulostenKirjaus
 
         nimijono = pe.NIMI + Space(6)
         SeKohta = Len(nimijono)
-        parinNumeroJono = Trim(pe.SEURA)
-        SeKohta1 = Len(parinNumeroJono)
-        nimijono = nimijono.Insert(SeKohta - SeKohta1, parinNumeroJono)
-        parinNumeroJono = nimijono.Substring(0, SeKohta)
+        pelaaja1Jono = Trim(pe.SEURA)
+        SeKohta1 = Len(pelaaja1Jono)
+        nimijono = nimijono.Insert(SeKohta - SeKohta1, pelaaja1Jono)
+        pelaaja1Jono = nimijono.Substring(0, SeKohta)
         '--------------------------------------------------------------------------------------------------------
         'Haetaan 2 pelaajan nimitiedot nimijonoon ja talletetaan näyttöä varten muuttujaan
         FileGet(6, pe, kirjausPelaaja2)
         nimijono = pe.NIMI + Space(6)
-        parinNumero2Jono = Trim(pe.SEURA)
-        SeKohta2 = Len(parinNumero2Jono)
-        nimijono = nimijono.Insert(SeKohta - SeKohta2, parinNumero2Jono)
-        parinNumero2Jono = nimijono.Substring(0, SeKohta)
+        pelaaja2Jono = Trim(pe.SEURA)
+        SeKohta2 = Len(pelaaja2Jono)
+        nimijono = nimijono.Insert(SeKohta - SeKohta2, pelaaja2Jono)
+        pelaaja2Jono = nimijono.Substring(0, SeKohta)
         FileClose(6)
         '-------------------------------------------------------------------------------------------------------
 
         'Pelaajatunniste kootaan DataGridView:hen
-        pelaajatunniste = String.Format("{0,3}", kirjausPelaaja1) + " " + parinNumeroJono + "  - "
-        pelaajatunniste = pelaajatunniste + String.Format("{0,3}", kirjausPelaaja2) + " " + parinNumero2Jono
+        pelaajatunniste = String.Format("{0,3}", kirjausPelaaja1) + " " + pelaaja1Jono + "  - "
+        pelaajatunniste = pelaajatunniste + String.Format("{0,3}", kirjausPelaaja2) + " " + pelaaja2Jono
         DataGridView1.Item(1, valittuRivi).Value = pelaajatunniste
     End Sub
 End Class
