@@ -47,24 +47,24 @@ Public Class Form6
         End If
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim rivi151 As String
+        Dim valittuRivi As String
         Dim etunimi As String
         Dim sukunimi As String
         Dim indeksi As Integer
         If ListBox1.SelectedIndex < 0 Then Exit Sub
-        rivi151 = ListBox1.SelectedItem
+        valittuRivi = ListBox1.SelectedItem
         paivRiviIndeksi = ListBox1.SelectedIndex
-        pelnimi = Mid(rivi151, 5, 25)
+        pelnimi = Mid(valittuRivi, 5, 25)
         indeksi = InStr(1, pelnimi, " ")
         sukunimi = Mid(pelnimi, 1, indeksi)
         etunimi = Mid(pelnimi, indeksi + 1, Len(pelnimi) - indeksi)
         TextBox1.Text = sukunimi 'pe.NIMI
         TextBox2.Text = etunimi 'pe.NIMI
-        TextBox3.Text = Mid(rivi151, 30, 8) 'pe.SEURA
-        TextBox4.Text = Trim(Mid(rivi151, 38, 5))  'pe.SELO
-        TextBox5.Text = Trim(Mid(rivi151, 43, 5)) 'pe.LKM
-        TextBox6.Text = Mid(rivi151, 1, 3) 'pe.NRO
-        TextBox7.Text = Trim(Mid(rivi151, 48, 2)) 'pe.RYHNRO
+        TextBox3.Text = Mid(valittuRivi, 30, 8) 'pe.SEURA
+        TextBox4.Text = Trim(Mid(valittuRivi, 38, 5))  'pe.SELO
+        TextBox5.Text = Trim(Mid(valittuRivi, 43, 5)) 'pe.LKM
+        TextBox6.Text = Mid(valittuRivi, 1, 3) 'pe.NRO
+        TextBox7.Text = Trim(Mid(valittuRivi, 48, 2)) 'pe.RYHNRO
         pelNro = Val(TextBox6.Text)
         Button2.Enabled = True
         Label8.Text = ""
@@ -73,23 +73,23 @@ Public Class Form6
         Button1_Click(sender, Nothing)
     End Sub
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Dim rivi155 As String
+        Dim uusiRivi As String
         Dim nimiVirhe, seuraVirhe, seloVirhe, seloArvoVirhe, ryhmaVirhe As Boolean
         Dim viestiPaate As String
         viestiPaate = "" 'valmistelua varoitusviestiä varten
         nimiVirhe = False : seuraVirhe = False : seloVirhe = False : seloArvoVirhe = False : ryhmaVirhe = False
         tietojaMuutettu = True
-        rivi155 = StrDup(52, " ") 'pelaajan tietoja valmistellaan Listiin siirtymistä varten
-        Mid(rivi155, 1, 4) = TextBox6.Text  'pelaajan numero
+        uusiRivi = StrDup(52, " ") 'pelaajan tietoja valmistellaan Listiin siirtymistä varten
+        Mid(uusiRivi, 1, 4) = TextBox6.Text  'pelaajan numero
         pelnimi = LTrim(RTrim(TextBox1.Text) + " " + TextBox2.Text) 'sukunimi ja etunimi
         If pelnimi = "" Then
             nimiVirhe = True
         End If
-        Mid(rivi155, 5, 25) = pelnimi
+        Mid(uusiRivi, 5, 25) = pelnimi
         If LTrim(TextBox3.Text) = "" Then
             seuraVirhe = True
         End If
-        Mid(rivi155, 30, 8) = LTrim(TextBox3.Text)
+        Mid(uusiRivi, 30, 8) = LTrim(TextBox3.Text)
         ' "0" is the value the fields are reset to after saving, so an untouched SELO asks for an
         ' estimate.
         If TextBox4.Text = "0" Then
@@ -101,15 +101,15 @@ Public Class Form6
         Dim chars As Integer = Len(TextBox4.Text)
         ' Numbers are right-aligned to match the list layout: SELO "1850" goes to columns 39-42,
         ' games end at column 47 and the group at column 49.
-        Mid(rivi155, 43 - chars, chars) = TextBox4.Text
+        Mid(uusiRivi, 43 - chars, chars) = TextBox4.Text
         chars = Len(TextBox5.Text)
-        Mid(rivi155, 48 - chars, chars) = TextBox5.Text
+        Mid(uusiRivi, 48 - chars, chars) = TextBox5.Text
         chars = Len(TextBox7.Text)
-        Mid(rivi155, 50 - chars, chars) = TextBox7.Text
+        Mid(uusiRivi, 50 - chars, chars) = TextBox7.Text
         If Val(TextBox7.Text) < 1 Then
             ryhmaVirhe = True
         End If
-        If Form6Param = "korjaus" Then pelaajaList(paivRiviIndeksi) = rivi155
+        If Form6Param = "korjaus" Then pelaajaList(paivRiviIndeksi) = uusiRivi
         If nimiVirhe Or seuraVirhe Or seloVirhe Or seloArvoVirhe Or ryhmaVirhe Then
             If nimiVirhe Then viestiPaate = "Pelaajan nimi puuttuu"
             If seuraVirhe Then viestiPaate += vbCrLf + "Anna seuratieto tai maatunnus"
@@ -120,7 +120,7 @@ Public Class Form6
             tietojaMuutettu = False
         Else
             If Form6Param = "korjaus" Then
-                ListBox1.Items(paivRiviIndeksi) = rivi155
+                ListBox1.Items(paivRiviIndeksi) = uusiRivi
                 Button2.Enabled = False
             End If
             If tietojaMuutettu = True Then
