@@ -148,7 +148,7 @@ Public Class Form2
     End Sub
 
     Private Sub Selopaivitys_Click(sender As Object, e As EventArgs) Handles Selopaivitys.Click
-        Dim tiedoston1nimi, tiedoston2nimi, tanaNimi, tanaSelo, tanaLisenssi, kokoNIMI, lut, lStr As String, i, j, rKoko As Integer
+        Dim tiedoston1nimi, tiedoston2nimi, tanaNimi, tanaSelo, tanaLkm, viesti, tanaLisenssi, lStr As String, i, j, rKoko As Integer
         ' This local hides the shared path, so this handler never changes the shared value.
         Dim tiedPolku As String
         tiedPolku = hakemisto & "\selolist.txt"
@@ -181,8 +181,8 @@ Public Class Form2
                         ' A line may end before the count or the flag; padding blanks the missing columns.
                         tiedoston2nimi = tiedoston2nimi.PadRight(63)
                         tanaSelo = tiedoston2nimi.Substring(48, 4)
-                        tanaLisenssi = tiedoston2nimi.Substring(54, 6)
-                        lut = tiedoston2nimi.Substring(62, 1)
+                        tanaLkm = tiedoston2nimi.Substring(54, 6)
+                        tanaLisenssi = tiedoston2nimi.Substring(62, 1)
                         lStr = pelaajaList(i)
                         ' A blank rating in the list keeps the player's old rating. The count and
                         ' the flag are always overwritten.
@@ -194,9 +194,9 @@ Public Class Form2
                             lStr = lStr.Insert(34, tanaSelo)
                         End If
                         lStr = lStr.Remove(38, 6)
-                        lStr = lStr.Insert(38, tanaLisenssi)
+                        lStr = lStr.Insert(38, tanaLkm)
                         lStr = lStr.Remove(51, 1)
-                        lStr = lStr.Insert(51, lut)
+                        lStr = lStr.Insert(51, tanaLisenssi)
                         pelaajaList(i) = lStr
                         ' The first matching list line wins, and later duplicates are ignored.
                         Exit For
@@ -215,10 +215,10 @@ Public Class Form2
             Next i
             FileClose(1)
         End If
-        kokoNIMI = "Pelaajien selo, selopelien määrä ja  "
-        kokoNIMI = kokoNIMI & vbCrLf & "lisenssitieto on päivitetty tiedostoon "
-        kokoNIMI = kokoNIMI & vbCrLf & tiedPolku
-        MsgBox(kokoNIMI)
+        viesti = "Pelaajien selo, selopelien määrä ja  "
+        viesti = viesti & vbCrLf & "lisenssitieto on päivitetty tiedostoon "
+        viesti = viesti & vbCrLf & tiedPolku
+        MsgBox(viesti)
 
         ' päivitetään Perustiedot 
         tiedPolku = hakemisto & "\PERUS." & tunnus
@@ -236,10 +236,10 @@ Public Class Form2
                     ' without a match are left unchanged.
                     If tiedoston1nimi = tanaNimi Then
                         tanaSelo = tiedoston2nimi.Substring(34, 4)
-                        tanaLisenssi = tiedoston2nimi.Substring(38, 6)
+                        tanaLkm = tiedoston2nimi.Substring(38, 6)
                         ' Val reads the leading number and gives 0 for text. For example, "  12  "
                         ' gives 12.
-                        pe.LKM = CInt(Val(tanaLisenssi))
+                        pe.LKM = CInt(Val(tanaLkm))
                         If tanaSelo.Trim <> "" Then pe.SELO = CInt(Val(tanaSelo))
                         FilePut(6, pe, i + 1)
                         Exit For
@@ -249,11 +249,11 @@ Public Class Form2
             FileClose(6)
             ' ja peliluettelo, jos on aloiltu kierros tai parempaa
             ' Jos ei ole , niin TULOS-tiedostossa on vain kaksi kohtaa
-            kokoNIMI = "Pelaajien selot ja selopelien määrät "
-            kokoNIMI = kokoNIMI & vbCrLf & "on päivitetty tiedostoihin "
-            kokoNIMI = kokoNIMI & vbCrLf & tiedPolku
-            kokoNIMI = kokoNIMI & vbCrLf & hakemisto & "\TULOS." & tunnus
-            MsgBox(kokoNIMI)
+            viesti = "Pelaajien selot ja selopelien määrät "
+            viesti = viesti & vbCrLf & "on päivitetty tiedostoihin "
+            viesti = viesti & vbCrLf & tiedPolku
+            viesti = viesti & vbCrLf & hakemisto & "\TULOS." & tunnus
+            MsgBox(viesti)
             tiedPolku = hakemisto & "\KILPAILU." & tunnus
             FileOpen(10, tiedPolku, OpenMode.Random, , , Len(ki))
             FileGet(10, ki, 20)
