@@ -6,7 +6,6 @@ Public Class Dialog1
     End Sub
     Private Sub OK_Button_Click(sender As Object, e As EventArgs) Handles OK_Button.Click
         Me.DialogResult = DialogResult.OK
-        Me.DialogResult = DialogResult.OK
         tunnus = TextBox1.Text
         otsikko = TextBox2.Text
         kiermax = TextBox3.Text
@@ -26,7 +25,7 @@ Public Class Dialog1
         End If
         If Not System.IO.Directory.Exists(hakemisto) Then
             Try
-                Dim di As System.IO.DirectoryInfo = System.IO.Directory.CreateDirectory(hakemisto)
+                System.IO.Directory.CreateDirectory(hakemisto)
             Catch ex As Exception
                 MsgBox("Hakemiston Luonti epäonnistui")
                 luontiOk = 1
@@ -54,7 +53,6 @@ Public Class Dialog1
         ElseIf luontiOk = 0 Then
             'Turnaustiedoston luonti, vain jos aiemmat vaiheet onnistuivat
             Try
-                tiedPolku = hakemisto & "\" & "KILPAILU" & "." & tunnus
                 ' The record length must equal Len(ki) so FilePut writes whole records of that
                 ' layout.
                 FileOpen(10, tiedPolku, OpenMode.Random, , , Len(ki))

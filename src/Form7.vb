@@ -1,7 +1,6 @@
 Public Class Form7
     Private apuRivi As String
     Private ohjeTxt As String
-    Private pelNimi As String
     Private pelnro As Integer
     Private kr As Integer
     Private Sub Form7_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -63,7 +62,6 @@ Public Class Form7
         ' The player number comes from the first three characters of the row, where Load writes
         ' NRO right-aligned.
         pelnro = Val(Mid(apuRivi, 1, 3))
-        pelNimi = Mid(apuRivi, 4, 25)
 
         If Form7Param = "keskeytys" Then
             keskeytysTxt = "keskeyttänyt"

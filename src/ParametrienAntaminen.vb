@@ -87,8 +87,6 @@ Public Class ParametrienAntaminen
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         ' Palataan suorittamaan testaus-ohjelmavalikon valintoja
         Me.Close()
-        Return
-
     End Sub
 
 End Class

@@ -2,8 +2,7 @@ Public Class Selolistalta
 
 
     Private hakuAvain As String   'tallennatesse hakuakselia (näytetään vain Enter-painalluksen jälkeen) 
-    Private hAPituus As Integer
-    Private i, uusienLkm As Integer
+    Private uusienLkm As Integer
     Private pelaajaRivi As String
 
     Sub Selolistalta_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -32,9 +31,6 @@ Public Class Selolistalta
         ListBox1.Items.Clear()
         ' Both the key and the names are uppercased, so case does not matter.
         hakuAvain = UCase(TextBox1.Text)
-        If hakuAvain <> "" Then
-            hAPituus = Len(hakuAvain)
-        End If
 
         pit = seloList.Length
 

@@ -39,7 +39,6 @@ Public Class TeeRyhmat
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' ryhma holds one bound for each marked row and one for the last group.
         Dim ryhma(ListBox1.SelectedItems.Count) As Integer, ir As Integer, kor As Integer
-        Dim waste(10) As String
 
         ir = ListBox1.SelectedItems.Count + 1
         For kor = 0 To ir - 2
