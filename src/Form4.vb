@@ -163,7 +163,7 @@ Public Class Form4
     Private Sub KilpailunLopputuloksetToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KilpailunLopputuloksetToolStripMenuItem.Click
 
         Dim rivi, ryhmanalku, ryhma, apu, tulos0, tulos1, viesti, otsikkoryhma As String
-        Dim tulosteenLeveys, nimientayte, i, j, kr, luku1, pelaaja, rlkm, selotama, selo, kokotulos, tulos3, aste As Integer
+        Dim tulosteenLeveys, nimenPituus, i, j, kr, luku1, vastustajanSija, pelaajaNro, vertailuTapa, selo, kokotulos, tulos3, aste As Integer
         Dim tulos, pisteet As Single
 
         tiedPolku = hakemisto + "\" + "LOPPUTUL." + tunnus
@@ -200,15 +200,15 @@ Public Class Form4
                 Exit Sub
             End If
             FileGet(10, ki, kierrosLaskuri)
-            selotama = ki.VERTLAS
+            vertailuTapa = ki.VERTLAS
         End If
 
         tulosteenLeveys = 1
         For i = 1 To pelaajaLkm
             FileGet(6, pe, i)
             apu = Trim(pe.NIMI)
-            nimientayte = Len(apu)
-            If nimientayte > tulosteenLeveys Then tulosteenLeveys = nimientayte
+            nimenPituus = Len(apu)
+            If nimenPituus > tulosteenLeveys Then tulosteenLeveys = nimenPituus
         Next i
         tulosteenLeveys = tulosteenLeveys + 2
         ' The name column is the longest trimmed name plus 2, at least 18, so
@@ -238,20 +238,20 @@ Public Class Form4
             ' Record i of VERTAUS gives in SELONR the record number of the player placed i-th;
             ' that number then indexes VERTAUS, PERUS and TULOS.
             FileGet(11, VE, i)
-            rlkm = VE.SELONR
-            FileGet(11, VE, rlkm)
-            FileGet(6, pe, rlkm)
+            pelaajaNro = VE.SELONR
+            FileGet(11, VE, pelaajaNro)
+            FileGet(6, pe, pelaajaNro)
             ryhma = KIRJ(pe.RYHNRO)
             pisteet = VE.TULOS
             If ryhmanalku <> ryhma Then
-                ' selotama comes from the current round's VERTLAS: 1 prints a heading for each new
+                ' vertailuTapa comes from the current round's VERTLAS: 1 prints a heading for each new
                 ' RYHNRO group, above 1 prints the column heading once before the first player.
-                If selotama = 1 Then
+                If vertailuTapa = 1 Then
                     PrintLine(1, " ")
                     rivi = "  " + ryhma + "-ryhmä" + Space(27) + otsikkoryhma
                     PrintLine(1, rivi)
                 End If
-                If selotama > 1 And ryhmanalku = " " Then
+                If vertailuTapa > 1 And ryhmanalku = " " Then
                     rivi = Space(36) + otsikkoryhma
                     PrintLine(1, rivi)
                 End If
@@ -275,7 +275,7 @@ Public Class Form4
                 luku1 = 1000 * j
                 ' TULOS records are numbered 1000 × round + player record, e.g. round 3 of player
                 ' 12 is record 3012.
-                FileGet(8, tu, luku1 + rlkm)
+                FileGet(8, tu, luku1 + pelaajaNro)
                 tulos0 = " "
                 tulos1 = " "
                 apu = " "
@@ -288,13 +288,13 @@ Public Class Form4
 
                 If tu.VASTUS > 0 Then
                     FileGet(11, VE, tu.VASTUS)
-                    pelaaja = VE.PALKNR
+                    vastustajanSija = VE.PALKNR
                 Else
-                    pelaaja = 0
+                    vastustajanSija = 0
                 End If
 
-                If pelaajaLkm > 99 Then rivi = rivi + apu + tulos0 + String.Format("{0,3}", pelaaja)
-                If pelaajaLkm < 100 Then rivi = rivi + apu + tulos0 + String.Format("{0,2}", pelaaja)
+                If pelaajaLkm > 99 Then rivi = rivi + apu + tulos0 + String.Format("{0,3}", vastustajanSija)
+                If pelaajaLkm < 100 Then rivi = rivi + apu + tulos0 + String.Format("{0,2}", vastustajanSija)
 
             Next j
 
