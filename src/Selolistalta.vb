@@ -11,7 +11,7 @@ Public Class Selolistalta
             MsgBox("Hae ensin Selolistan tiedot käyttöön")
             Me.Close()
         End If
-        Label2.Text = seloListaOts     'teksti mm. varoittaa, jos Kiekon tiedoissa selolistatiedostoon pittää kohdistaa muu; selolistaOts = SELOLISTA.mTos
+        Label2.Text = seloListaOts     'selolist.txt:n otsikkorivi
     End Sub
 
     ''' <summary>
@@ -56,9 +56,9 @@ Public Class Selolistalta
 
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click 'siirtää pelaaja tiedot listaBoxiin(2), josta ne varsinaiseen taulukkoon(dataGrid)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click 'siirtää pelaaja tiedot listaBoxiin(2), josta Tallenna vie ne PELAAJAT-tiedostoon
         Dim valitutTiedot As String
-        Dim selonimi, selotunnus As String
+        Dim sukunimi, etunimi As String
 
         valitutTiedot = ListBox1.SelectedItem
         ' With nothing selected, SelectedItem is Nothing, which VB treats as equal to "", so the
@@ -67,21 +67,21 @@ Public Class Selolistalta
             Exit Sub
         End If
 
-        selonimi = Mid(valitutTiedot, 7, 18)      'selolistan alkuperäisen rivin mukaiset positiot
-        selotunnus = Mid(valitutTiedot, 25, 13)
+        sukunimi = Mid(valitutTiedot, 7, 18)      'selolistan alkuperäisen rivin mukaiset positiot
+        etunimi = Mid(valitutTiedot, 25, 13)
         ' The row starts as 52 spaces because the Mid statement never changes the string's length.
         ' Each field lands at a fixed column: name 1-25, 26-34, 35-38, 39-44 and 52. Columns 45-51
         ' stay blank.
         pelaajaRivi = StrDup(52, " ")
         Dim valmisNimi As String
-        valmisNimi = LTrim(RTrim(selonimi) + " " + selotunnus)
-        ' Only the first 25 characters fit. Name (18) + space + tunnus (13) can reach 32, so the
+        valmisNimi = LTrim(RTrim(sukunimi) + " " + etunimi)
+        ' Only the first 25 characters fit. Surname (18) + space + first name (13) can reach 32, so the
         ' tail of a long entry is cut off.
         Mid(pelaajaRivi, 1, 25) = valmisNimi               'alustetun pomminvarman jonon osat tallennusta varten 
-        Mid(pelaajaRivi, 26, 9) = Mid(valitutTiedot, 38, 9)    'pelaaja.rankingpistelaj5
-        Mid(pelaajaRivi, 35, 4) = Mid(valitutTiedot, 49, 4)    'pelaaja.rankinggp6
-        Mid(pelaajaRivi, 39, 6) = Mid(valitutTiedot, 55, 6)    'pelaaja.selorank7
-        Mid(pelaajaRivi, 52, 1) = Mid(valitutTiedot, 63, 1)    'pelaaja.ikÄr
+        Mid(pelaajaRivi, 26, 9) = Mid(valitutTiedot, 38, 9)    'seura
+        Mid(pelaajaRivi, 35, 4) = Mid(valitutTiedot, 49, 4)    'SELO
+        Mid(pelaajaRivi, 39, 6) = Mid(valitutTiedot, 55, 6)    'selopelien määrä
+        Mid(pelaajaRivi, 52, 1) = Mid(valitutTiedot, 63, 1)    'lisenssitieto
         ListBox2.Items.Add(pelaajaRivi)
         ' Clearing the search text leaves ListBox1 showing the earlier results.
         TextBox1.Text = ""
