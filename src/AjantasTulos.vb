@@ -30,7 +30,7 @@ Public Class AjantasTulos
     ' Label1 start at 12 point bold.
     ComboBox1.SelectedIndex = ComboBox1.Items.Count - 1   'fontin koko oletus vahvistaa tekstin
 
-    'Akserit
+    'Ankkurit
     ListBox1.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Top Or AnchorStyles.Right
     GroupBox1.Anchor = AnchorStyles.Right
     '-----------------------------------------------------------------------------------------------------
