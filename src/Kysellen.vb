@@ -7,7 +7,6 @@ Public Class Kysellen
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim pelaajaRivi, pelnimi, viestiPaate As String
-        Dim jnx As Integer
 
         pelnimi = LTrim(RTrim(TextBox1.Text) + " " + Trim(TextBox2.Text))
         viestiPaate = ""
@@ -26,12 +25,10 @@ Public Class Kysellen
         Mid(pelaajaRivi, 35, 4) = String.Format("{0,4}", CInt(Val(TextBox4.Text)))
         Mid(pelaajaRivi, 39, 6) = String.Format("{0,6}", CInt(Val(TextBox5.Text)))
 
-        For jnx = 0 To pelaajaLkm - 1
-            If pelaajaRivi.Substring(0, 33) = pelaajaList(jnx).Substring(0, 33) Then
-                MsgBox("Pelaajan  " + pelaajaRivi + vbCrLf + "tiedot on jo tiedostossa, rivi ohitetaan.")
-                Exit Sub
-            End If
-        Next jnx
+        If PelaajaJoListalla(pelaajaRivi) Then
+            MsgBox("Pelaajan  " + pelaajaRivi + vbCrLf + "tiedot on jo tiedostossa, rivi ohitetaan.")
+            Exit Sub
+        End If
 
         tiedPolku = hakemisto + "\" + "PELAAJAT" + "." + tunnus
         FileOpen(1, tiedPolku, OpenMode.Append, OpenAccess.Default, OpenShare.Default)

@@ -145,6 +145,15 @@ Public Module Module1
         FileClose(1)
     End Sub
 
+    ''' <summary>Onko pelaaja jo pelaajaList-taulukossa: sama nimi ja seura (33 ensimmäistä merkkiä).</summary>
+    Public Function PelaajaJoListalla(rivi As String) As Boolean
+        For jnx As Integer = 0 To pelaajaLkm - 1
+            ' Every row in pelaajaList must be at least 33 characters long, or Substring throws.
+            If rivi.Substring(0, 33) = pelaajaList(jnx).Substring(0, 33) Then Return True
+        Next jnx
+        Return False
+    End Function
+
     Public Sub SelolistanTiedot()
         Dim rivit As New List(Of String)
         Dim polku As String = hakemisto & "\selolist.txt"

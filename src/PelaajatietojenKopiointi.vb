@@ -20,8 +20,7 @@ Public Class PelaajatietojenKopiointi
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim lahde, pelaajaRivi As String
         Dim uudet As New List(Of String)
-        Dim lkm, jnx As Integer
-        Dim tunnusHit As Boolean
+        Dim lkm As Integer
 
         lahde = TextBox2.Text + "\" + "PELAAJAT" + "." + TextBox1.Text
         If TextBox1.Text = "" Or Not File.Exists(lahde) Then
@@ -41,14 +40,7 @@ Public Class PelaajatietojenKopiointi
         FileOpen(1, tiedPolku, OpenMode.Append, OpenAccess.Default, OpenShare.Default)
         For Each pelaajaRivi In uudet
             ' Sama päällekkäisyyden tarkistus kuin Selolistalta: nimi + seura (33 merkkiä)
-            tunnusHit = False
-            For jnx = 0 To pelaajaLkm - 1
-                If pelaajaRivi.Substring(0, 33) = pelaajaList(jnx).Substring(0, 33) Then
-                    tunnusHit = True
-                    Exit For
-                End If
-            Next jnx
-            If Not tunnusHit Then
+            If Not PelaajaJoListalla(pelaajaRivi) Then
                 PrintLine(1, pelaajaRivi)
                 lkm = lkm + 1
                 pelaajaLkm = pelaajaLkm + 1

@@ -94,7 +94,6 @@ Public Class Selolistalta
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim inx As Integer = 0
-        Dim jnx As Integer = 0
         Dim tunnusHit As Boolean
         tiedPolku = hakemisto + "\" + "PELAAJAT" + "." + tunnus        'luodaan kilpailu/käyttäjäkohtainen tiedostonimi
 
@@ -119,15 +118,10 @@ Public Class Selolistalta
                 If pelaajaRivi <> " " Then
 
                     If pelaajaLkm > 0 Then                     'jos jokin jo kirjattu pelaaja tiedostossa,vertaa päällekkäisyyden estämisen vuoksi  
-                        For jnx = 0 To pelaajaLkm - 1
-                            ' Every row in pelaajaList must be at least 33 characters long, or
-                            ' Substring throws.
-                            If pelaajaRivi.Substring(0, 33) = pelaajaList(jnx).Substring(0, 33) Then    '0-32 eli 33 kpl tarkastus nimi + tunnus
-                                tunnusHit = True
-                                MsgBox("Pelaajan  " + pelaajaRivi + vbCrLf + "tiedot on jo tiedostossa, rivi ohitetaan.")
-                                Exit For
-                            End If
-                        Next jnx
+                        If PelaajaJoListalla(pelaajaRivi) Then    '0-32 eli 33 kpl tarkastus nimi + tunnus
+                            tunnusHit = True
+                            MsgBox("Pelaajan  " + pelaajaRivi + vbCrLf + "tiedot on jo tiedostossa, rivi ohitetaan.")
+                        End If
                     End If
                     If Not tunnusHit Then
                         PrintLine(1, pelaajaRivi)        'kirjoitetaan uuden pelaajan rivi tiedostoon
